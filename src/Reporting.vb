@@ -175,6 +175,14 @@ Module Reporting
 
     End Function
 
+    ''' <summary>
+    ''' Hands back the sheet's cells once a block of values has been written through them.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function CellsWriteDataToExcel(ByVal xlSheet As Excel.Worksheet, ByVal xlRange As Excel.Range) As Excel.Range
+        Return xlSheet.Cells
+    End Function
+
 #End Region
 
 
