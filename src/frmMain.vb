@@ -65,7 +65,7 @@ Public Class frmMain
                 ' The wrap keeps inpx inside 0 to 3, the four columns read per row.
                 If inpx >= 4 Then inpx = 0
             Next
-            If Trim(Temp(0)) <> "" Then
+            If Trim(Temp(1)) <> "" Then
                 xmlfile.WriteStartElement("Test", "TAA001", "Test")
                 xmlfile.WriteAttributeString("TestCategory", "urn:Security", "TestCategory")
                 xmlfile.WriteElementString("Attack_Name", Trim(Temp(1)))
