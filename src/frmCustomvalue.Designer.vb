@@ -46,6 +46,7 @@ Partial Class frmCustomvalue
         Me.txtTestName.ReadOnly = True
         Me.txtTestName.Size = New System.Drawing.Size(352, 20)
         Me.txtTestName.TabIndex = 1
+        Me.txtTestName.TabStop = False
         '
         'Label2
         '
