@@ -12,7 +12,7 @@ Public Class frmCustomvalue
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         Dim varOld, varNew As Double
         ' ListView1_ItemChecked reads column 4 back as a number when the row is unchecked.
-        If Not Double.TryParse(txtCustomValue.Text, varNew) OrElse varNew < 0 Then
+        If Not (Double.TryParse(txtCustomValue.Text, varNew) AndAlso varNew >= 0) Then
             MessageBox.Show("Invalid value!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If

@@ -244,7 +244,7 @@ Public Class Range
             Dim cell As ICell = row.GetCell(mLeft - 1, MissingCellPolicy.CREATE_NULL_AS_BLANK)
             If value Is Nothing Then
                 cell.SetCellType(CellType.Blank)
-            ElseIf TypeOf value Is String OrElse TypeOf value Is Boolean OrElse Not TypeOf value Is IConvertible Then
+            ElseIf TypeOf value Is String OrElse Not TypeOf value Is IConvertible Then
                 cell.SetCellValue(value.ToString())
             Else
                 cell.SetCellValue(Convert.ToDouble(value))
