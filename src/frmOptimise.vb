@@ -8,12 +8,15 @@ Public Class frmOptimise
 
     Private Sub frmFinalConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Both values come from the focused row of frmMain.ListView1: column 1 holds the test name
-        ' and column 4 the estimated effort. A row must have focus before this dialog loads.
-        txtTestName.Text = frmMain.ListView1.Items(frmMain.ListView1.FocusedItem.Index()).SubItems(1).Text
-        txtOriEstimated.Text = frmMain.ListView1.Items(frmMain.ListView1.FocusedItem.Index()).SubItems(4).Text
+        ' and column 4 the estimated effort. With no row focused, or no effort, the dialog closes.
+        If frmMain.ListView1.FocusedItem IsNot Nothing Then
+            txtTestName.Text = frmMain.ListView1.Items(frmMain.ListView1.FocusedItem.Index()).SubItems(1).Text
+            txtOriEstimated.Text = frmMain.ListView1.Items(frmMain.ListView1.FocusedItem.Index()).SubItems(4).Text
+        End If
         If Trim(txtOriEstimated.Text) = "" Then
             Me.Close()
             MessageBox.Show("Select item first!", "Information", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End If
         cboTestApproach.Enabled = False
         cboTestApproach.Text = "<Select test approach>"

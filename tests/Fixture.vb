@@ -33,6 +33,33 @@ Module Fixture
         Next
     End Sub
 
+    ''' <summary>
+    ''' Runs action, closing each message box that it shows. Gives back their captions, and the
+    ''' text of each error that reaches the program's error dialog.
+    ''' </summary>
+    Public Function Messages(ByVal action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim failed As Threading.ThreadExceptionEventHandler = Sub(sender, e) shown.Add(e.Exception.Message)
+        Dim closer As New Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub()
+                                    For Each box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                        If box.GetType().Name = "MessageBoxForm" Then
+                                            shown.Add(box.Text)
+                                            box.Close()
+                                        End If
+                                    Next
+                                End Sub
+        AddHandler Application.ThreadException, failed
+        closer.Start()
+        Try
+            action()
+        Finally
+            closer.Dispose()
+            RemoveHandler Application.ThreadException, failed
+        End Try
+        Return shown
+    End Function
+
     ''' <summary>The first row of the list whose attack name is name.</summary>
     Public Function Row(ByVal name As String) As ListViewItem
         For Each item As ListViewItem In Main.ListView1.Items

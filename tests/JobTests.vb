@@ -90,6 +90,17 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub OptimiseWithoutAnEstimatedRowAsksForOneAndCloses()
+        ' A freshly loaded list has no focused row.
+        LoadCatalogue()
+        Assert.Equal({"Information"}, Messages(AddressOf Main.Button1.PerformClick))
+
+        Main.ListView1.FocusedItem = Row("XSS")
+        Assert.Equal({"Information"}, Messages(AddressOf Main.Button1.PerformClick))
+        Assert.False(TA_Mapper.My.MyProject.Forms.frmOptimise.Visible)
+    End Sub
+
+    <Fact>
     Public Sub CalculateRoundsHalfToEvenAndEnablesTheReport()
         LoadCatalogue()
         Tick("Authorisation", "XSS")
