@@ -35,6 +35,7 @@ Public Class frmMain
         Dim Temp(4) As String
         Dim tint, inpx, iny As Integer
         Dim xm As String
+        Dim CategoryOpen As Boolean
         Dim xapp As Microsoft.Office.Interop.Excel.Application
         Dim xbook As Microsoft.Office.Interop.Excel.Workbook
         Dim xsheet As Microsoft.Office.Interop.Excel.Worksheet
@@ -51,9 +52,12 @@ Public Class frmMain
 
         ' Only rows 3 to 100 are scanned. "EOF" in any of columns A to D stops early.
         For tint = 3 To 100
-            ' A row with column B empty opens an element named after its column A text.
+            ' A row with column B empty closes the category before it and opens an element named
+            ' after its column A text.
             If (xsheet.Cells(tint, 2).value) = "" Then
+                If CategoryOpen Then xmlfile.WriteEndElement()
                 xmlfile.WriteStartElement((Trim(xsheet.Cells(tint, 1).value)))
+                CategoryOpen = True
             End If
             inpx = 0
             For iny = 1 To 4

@@ -19,6 +19,8 @@ Public Class LoadItemsTests
         Assert.NotEqual(Color.Black, Row("XSS").BackColor)
         Assert.Equal({120, 60, 180, 120, 4, 3}, {TA_Mapper.Estimate.nURL, TA_Mapper.Estimate.oURL, TA_Mapper.Estimate.nGET, TA_Mapper.Estimate.nPOST, TA_Mapper.Estimate.nPrivfunc, TA_Mapper.Estimate.nRoles})
         Assert.Contains("<Attack_Name>XSS</Attack_Name><TestID>S005</TestID><Estimation_Type>T1</Estimation_Type>", File.ReadAllText("config.xml"))
+        ' Each category closes before the next one opens.
+        Assert.Contains("</Test:TAA001></Authentication_Authorisation><Session_Cookie>", File.ReadAllText("config.xml"))
         Assert.Contains("<Estimator_Config>", File.ReadAllText("config1.xml"))
     End Sub
 
