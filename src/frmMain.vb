@@ -47,8 +47,17 @@ Public Class frmMain
         GenerateConfig()
         xm = fPath
         xapp = New Microsoft.Office.Interop.Excel.Application
-        xbook = xapp.Workbooks.Open(xm)
-        xsheet = xbook.Worksheets(vulcat)
+        Try
+            xbook = xapp.Workbooks.Open(xm)
+            xsheet = xbook.Worksheets(vulcat)
+        Catch
+            ' With no workbook, or no such sheet in it, config.xml and Excel are let go before the
+            ' error goes on to the caller.
+            xmlfile.Close()
+            xapp.Quit()
+            releaseObject(xapp)
+            Throw
+        End Try
 
         ' Only rows 3 to 100 are scanned. "EOF" in any of columns A to D stops early.
         For tint = 3 To 100
@@ -112,18 +121,25 @@ Loop1:
         Dim lsrow As ListViewItem
 
         xm = fPath
-        xbook = xapp.Workbooks.Open(xm)
-        xsheet = xbook.Worksheets("Inputs")
-        ' Column C, rows 2 to 7 of the Inputs sheet, holds the application metrics used by the
-        ' effort figures.
-        nURL = xsheet.Cells(2, 3).value
-        oURL = xsheet.Cells(3, 3).value
-        nGET = xsheet.Cells(4, 3).value
-        nPOST = xsheet.Cells(5, 3).value
-        nPrivfunc = xsheet.Cells(6, 3).value
-        nRoles = xsheet.Cells(7, 3).value
+        Try
+            xbook = xapp.Workbooks.Open(xm)
+            xsheet = xbook.Worksheets("Inputs")
+            ' Column C, rows 2 to 7 of the Inputs sheet, holds the application metrics used by the
+            ' effort figures.
+            nURL = xsheet.Cells(2, 3).value
+            oURL = xsheet.Cells(3, 3).value
+            nGET = xsheet.Cells(4, 3).value
+            nPOST = xsheet.Cells(5, 3).value
+            nPrivfunc = xsheet.Cells(6, 3).value
+            nRoles = xsheet.Cells(7, 3).value
 
-        xsheet = xbook.Worksheets(vulcat)
+            xsheet = xbook.Worksheets(vulcat)
+        Catch
+            ' Excel is let go when the workbook or a sheet is missing.
+            xapp.Quit()
+            releaseObject(xapp)
+            Throw
+        End Try
         lsrow = New ListViewItem
 
         For tint = 3 To 100

@@ -25,6 +25,15 @@ Public Class LoadItemsTests
     End Sub
 
     <Fact>
+    Public Sub LoadItemsWithNoWorkbookOrSheetLeavesConfigXmlFreeForTheNextLoad()
+        ' A cancelled file dialog leaves the path empty.
+        Assert.ThrowsAny(Of ArgumentException)(Sub() Main.CreateAttackXML("", "CS-VCat"))
+        Assert.ThrowsAny(Of ArgumentException)(Sub() Main.CreateAttackXML(Workbook, "OWASP"))
+        LoadCatalogue()
+        Assert.Equal(11, Main.ListView1.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub ExcelReportHoldsTheSummaryAndOneDetailedRowPerCheckedTest()
         LoadCatalogue()
         Tick("Authorisation", "XSS")
