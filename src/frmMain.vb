@@ -133,6 +133,7 @@ Loop1:
             nPrivfunc = xsheet.Cells(6, 3).value
             nRoles = xsheet.Cells(7, 3).value
 
+            releaseObject(xsheet)
             xsheet = xbook.Worksheets(vulcat)
         Catch
             ' Excel is let go when the workbook or a sheet is missing.
