@@ -299,7 +299,7 @@ Loop1:
                 frmOptimise.Show()
             Case "Set Custom Value"
                 On Error Resume Next
-                If Len(ListView1.Items(ListView1.FocusedItem.Index).SubItems(3).Text) Then
+                If ListView1.FocusedItem IsNot Nothing AndAlso Len(ListView1.Items(ListView1.FocusedItem.Index).SubItems(3).Text) Then
                     ListView1.Items(ListView1.FocusedItem.Index).SubItems(3).Text = "Custom"
                     ' If the row was unchecked, this raises ItemChecked. The row is already typed
                     ' Custom when that handler runs.
