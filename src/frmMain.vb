@@ -316,7 +316,7 @@ Loop1:
         ' Attach context menu to items
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Right
-                ContextMenuStrip1.Show()
+                ContextMenuStrip1.Show(ListView1, e.Location)
         End Select
     End Sub
 
