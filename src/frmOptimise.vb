@@ -102,7 +102,7 @@ Public Class frmOptimise
         Dim varCurrent, varNew, varReduce As Double
         varCurrent = CDbl(txtOriEstimated.Text)
         On Error Resume Next
-        If CDbl(cboReduce.Text) >= 0 And CDbl(cboReduce.Text) <= 100 Then
+        If cboReduce.Text = "" OrElse IsNumeric(cboReduce.Text) AndAlso CDbl(cboReduce.Text) >= 0 AndAlso CDbl(cboReduce.Text) <= 100 Then
             If varCurrent > 1 And cboReduce.Text <> "" Then
                 varReduce = CDbl(cboReduce.Text)
                 varNew = Math.Round(varCurrent - varCurrent * (varReduce / 100), 2)
@@ -134,7 +134,7 @@ Public Class frmOptimise
         On Error Resume Next
         ' Entries must fall between 0 and 100 percent. Anything else is reset to "0", which
         ' re-enters this handler with a valid value.
-        If CDbl(cboAdd.Text) >= 0 And CDbl(cboAdd.Text) <= 100 Then
+        If cboAdd.Text = "" OrElse IsNumeric(cboAdd.Text) AndAlso CDbl(cboAdd.Text) >= 0 AndAlso CDbl(cboAdd.Text) <= 100 Then
             varAdd = CDbl(cboAdd.Text)
             varNew = Math.Round(varCurrent + varCurrent * (varAdd / 100), 2)
             txtNewEffort.Text = varNew
