@@ -156,7 +156,10 @@ Module Reporting
 
         Next
 
+        Err.Clear()
         xlWorkbook.SaveAs(filepath)
+        ' The report counts as written when the save itself raised no error.
+        XLSReportGen = (Err.Number = 0)
 
         ' The workbook was already saved, so closing without saving avoids a second save prompt.
         xlWorkbook.Close(savechanges:=False)
@@ -314,6 +317,7 @@ Module Reporting
         f.WriteLine(str1)
 
         f.Close()
+        HTMLReportGen = True
 
     End Function
 
