@@ -157,7 +157,7 @@ Module Common
             tWriter.Flush()
             tWriter.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Module
