@@ -255,8 +255,8 @@ Loop1:
 
         TestCat = ListView1.Items(e.Item.Index).SubItems(3).Text
         CurrentEffort = SelectedAttacks
-        ' For a Custom row the hours come from the value in the effort column, not from effort().
-        ' So this must be read before that column is cleared below.
+        ' For a Custom or optimised row the hours come from the value in the effort column, not
+        ' from effort(). So this must be read before that column is cleared below.
         Dim WasCustom As Double
         If (e.Item.Checked) Then
             ListView1.Items(e.Item.Index).SubItems(4).Text = effort(TestCat)
@@ -276,7 +276,9 @@ Loop1:
             ' When the running total is already zero, nothing is subtracted. The result is also
             ' clamped at zero below.
             If CurrentEffort Then
-                If (TestCat <> "Custom") Then
+                ' A row that Optimise Effort changed holds its details in column 6, and gives back
+                ' its column 4 value, as a Custom row does.
+                If (TestCat <> "Custom") And ListView1.Items(e.Item.Index).SubItems(6).Text = "" Then
                     CurrentEffort = SelectedAttacks - effort(TestCat)
                 Else
                     CurrentEffort = SelectedAttacks - WasCustom

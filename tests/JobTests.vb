@@ -73,6 +73,9 @@ Public Class JobTests
         Assert.Equal({"0.5", "Automated (Only)", "oE = 2.5, Decrease in effort = 80%"},
                      {Row("XSS").SubItems(4).Text, Row("XSS").SubItems(5).Text, Row("XSS").SubItems(6).Text})
         Assert.Equal("2.5", Main.txtTempBuffer.Text)
+        ' Unticking gives back the optimised effort, not the estimate.
+        Row("XSS").Checked = False
+        Assert.Equal("2", Main.txtTempBuffer.Text)
     End Sub
 
     <Fact>
