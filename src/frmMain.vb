@@ -189,6 +189,8 @@ Loop1:
     Private Sub btnLoadItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadItems.Click
         ' I hate exit button, which either does the same functionality as delete and does something extra or becomes redundent
         ' As user might press the delete key. Hence the idea in place is to toggle the items from list
+        ' A missing workbook or sheet is reported, and the list stays empty.
+        On Error GoTo LoadFailed
         If ListView1.Items.Count Then
             ListView1.Items.Clear()
         Else
@@ -210,6 +212,9 @@ Loop1:
                     MessageBox.Show("This category is not activated in Beta", "TA-Mapper", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Select
         End If
+        Exit Sub
+LoadFailed:
+        MessageBox.Show(Err.Description, "TA-Mapper", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 
     Private Sub ResetForm()

@@ -25,9 +25,13 @@ Public Class LoadItemsTests
     End Sub
 
     <Fact>
-    Public Sub LoadItemsWithNoWorkbookOrSheetLeavesConfigXmlFreeForTheNextLoad()
-        ' A cancelled file dialog leaves the path empty.
-        Assert.ThrowsAny(Of ArgumentException)(Sub() Main.CreateAttackXML("", "CS-VCat"))
+    Public Sub LoadItemsWithNoWorkbookOrSheetSaysSoAndLeavesConfigXmlFree()
+        LoadCatalogue()
+        Main.ListView1.Items.Clear()
+        ' A cancelled file dialog leaves the path empty, and Load Items enabled.
+        Main.txtFilePath.Text = ""
+        Main.btnLoadItems.Enabled = True
+        Assert.Equal({"TA-Mapper"}, Messages(AddressOf Main.btnLoadItems.PerformClick))
         Assert.ThrowsAny(Of ArgumentException)(Sub() Main.CreateAttackXML(Workbook, "OWASP"))
         LoadCatalogue()
         Assert.Equal(11, Main.ListView1.Items.Count)
