@@ -132,8 +132,8 @@ Public Class frmOptimise
         End If
         varCurrent = CDbl(txtOriEstimated.Text)
         On Error Resume Next
-        ' Entries must fall between 0 and 100 percent. Anything else is reset to "0", which
-        ' re-enters this handler with a valid value.
+        ' Entries must fall between 0 and 100 percent, or the box is empty while one is typed.
+        ' Anything else is reset to "0", which re-enters this handler with a valid value.
         If cboAdd.Text = "" OrElse IsNumeric(cboAdd.Text) AndAlso CDbl(cboAdd.Text) >= 0 AndAlso CDbl(cboAdd.Text) <= 100 Then
             varAdd = CDbl(cboAdd.Text)
             varNew = Math.Round(varCurrent + varCurrent * (varAdd / 100), 2)
