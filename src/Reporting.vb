@@ -85,7 +85,7 @@ Module Reporting
         xlSheet.Range("A1", "C1").Font.Size = 18
         xlSheet.Range("A1", "C1").Font.ColorIndex = 5
 
-        xlRange = xlSheet.CellsWriteDataToExcel(xlRange)
+        xlRange = xlSheet.Cells
 
         ' Header row of the summary table gets larger bold text and a solid fill.
         xlApp.Range("A4:B4").Select()
@@ -134,7 +134,7 @@ Module Reporting
         xlSheet.Range("A1", "F1").Interior.ColorIndex = 37
         xlSheet.Range("A1", "F1").Interior.Pattern = Excel.XlPattern.xlPatternSolid
 
-        xlRange = xlSheet.CellsWriteDataToExcel(xlRange)
+        xlRange = xlSheet.Cells
 
         ' Data rows start directly under the header in row 1, one row per checked test.
         chkCount = 2
@@ -176,14 +176,6 @@ Module Reporting
 
         Exit Function
 
-    End Function
-
-    ''' <summary>
-    ''' Hands back the sheet's cells once a block of values has been written through them.
-    ''' </summary>
-    <System.Runtime.CompilerServices.Extension()> _
-    Public Function CellsWriteDataToExcel(ByVal xlSheet As Excel.Worksheet, ByVal xlRange As Excel.Range) As Excel.Range
-        Return xlSheet.Cells
     End Function
 
 #End Region
