@@ -16,14 +16,11 @@ Module Reporting
 
 
         Dim ObjPubChk As ListView.CheckedListViewItemCollection
-        Dim CurDirectory As String
 
         Dim chkCount As Integer
-        Dim item, item2 As ListViewItem
-        Dim effort(4) As String
+        Dim item As ListViewItem
         Dim vulnefforts As Integer
         Dim xlApp As Excel.Application = Nothing
-        Dim xlWorkbooks As Excel.Workbooks = Nothing
         Dim xlWorkbook As Excel.Workbook = Nothing
         Dim xlSheet As Excel.Worksheet = Nothing
         Dim xlSheets As Excel.Sheets = Nothing
@@ -43,8 +40,6 @@ Module Reporting
         ' From here on, errors are ignored and execution moves to the next statement, so a failed
         ' Excel call does not stop the later steps.
         xlApp = CreateObject("Excel.Application")
-
-        CurDirectory = Dir$(filepath, vbNormal)
 
         xlWorkbook = xlApp.Workbooks.Add()
 
@@ -143,7 +138,6 @@ Module Reporting
 
         For Each item In ObjPubChk
 
-            item2 = New ListViewItem
             ' SubItems(0) is the item's own text, so columns A to F take SubItems(1) to
             ' SubItems(6). Each checked item needs at least seven subitems.
             xlSheet.Cells(chkCount, 1).Value = item.SubItems(1).Text
@@ -193,9 +187,7 @@ Module Reporting
 
         Dim ObjPubChk As ListView.CheckedListViewItemCollection
 
-        Dim chkCount As Integer
-        Dim item, item2 As ListViewItem
-        Dim effort(4) As String
+        Dim item As ListViewItem
         Dim vulnefforts As Integer
 
         Dim f As StreamWriter
@@ -286,7 +278,6 @@ Module Reporting
         ' header row.
         For Each item In ObjPubChk
 
-            item2 = New ListViewItem
             str1 = str1 & "<TR>" & vbCrLf
             str1 = str1 & "<td width=" & Chr(34) & "300" & Chr(34) & " align=" & Chr(34) & "left" & Chr(34) & ">" & item.SubItems(1).Text & "</td>" & vbCrLf
             str1 = str1 & "<td align=" & Chr(34) & "left" & Chr(34) & ">" & item.SubItems(2).Text & "</td>" & vbCrLf
