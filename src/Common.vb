@@ -33,11 +33,10 @@ Module Common
     End Sub
 
     Public Sub GenerateConfig()
-        Dim enc As System.Text.Encoding
         Try
             ' The relative name resolves against the current working directory, and an existing
             ' config1.xml there is overwritten.
-            Dim tWriter As New XmlTextWriter("config1.xml", enc)
+            Dim tWriter As New XmlTextWriter("config1.xml", Nothing)
             ' writes the xml declaration
             tWriter.WriteStartDocument()
             ' Open a element Estimator_Config

@@ -1,5 +1,4 @@
 Imports System.Xml
-Imports System.Text
 Imports System.IO
 Public Class frmMain
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Browse.Click
@@ -30,25 +29,22 @@ Public Class frmMain
 
     Public Sub CreateAttackXML(ByVal fPath As String, ByVal vulcat As String)
 
-        Dim xmlEncoding As Encoding
         Dim xmlfile As XmlTextWriter
         Dim Temp(4) As String
         Dim tint, inpx, iny As Integer
-        Dim xm As String
         Dim CategoryOpen As Boolean
         Dim xapp As Microsoft.Office.Interop.Excel.Application
         Dim xbook As Microsoft.Office.Interop.Excel.Workbook
         Dim xsheet As Microsoft.Office.Interop.Excel.Worksheet
 
-        xmlfile = New XmlTextWriter("config.xml", xmlEncoding)
+        xmlfile = New XmlTextWriter("config.xml", Nothing)
         xmlfile.WriteStartDocument()
         xmlfile.WriteStartElement("CSV")
 
         GenerateConfig()
-        xm = fPath
         xapp = New Microsoft.Office.Interop.Excel.Application
         Try
-            xbook = xapp.Workbooks.Open(xm)
+            xbook = xapp.Workbooks.Open(fPath)
             xsheet = xbook.Worksheets(vulcat)
         Catch
             ' With no workbook, or no such sheet in it, config.xml and Excel are let go before the
@@ -65,7 +61,7 @@ Public Class frmMain
             ' after its column A text.
             If (xsheet.Cells(tint, 2).value) = "" Then
                 If CategoryOpen Then xmlfile.WriteEndElement()
-                xmlfile.WriteStartElement((Trim(xsheet.Cells(tint, 1).value)))
+                xmlfile.WriteStartElement(Trim(xsheet.Cells(tint, 1).value))
                 CategoryOpen = True
             End If
             inpx = 0
@@ -112,7 +108,6 @@ Loop1:
         Dim Temp(7) As String
         Dim tint, inpx, iny As Integer
 
-        Dim xm As String
         Dim xapp As New Microsoft.Office.Interop.Excel.Application
         Dim xbook As Microsoft.Office.Interop.Excel.Workbook
         ' Open input sheet and assign all the value constants and proceed to read attack category
@@ -120,9 +115,8 @@ Loop1:
 
         Dim lsrow As ListViewItem
 
-        xm = fPath
         Try
-            xbook = xapp.Workbooks.Open(xm)
+            xbook = xapp.Workbooks.Open(fPath)
             xsheet = xbook.Worksheets("Inputs")
             ' Column C, rows 2 to 7 of the Inputs sheet, holds the application metrics used by the
             ' effort figures.
@@ -356,7 +350,7 @@ LoadFailed:
         ' The attack total is rounded before the whole-hour inputs are added. Math.Round rounds
         ' half to even, so 12.5 becomes 12, and 12 + 8 + 2 + 0 + 5 = 27. The buffer is added as
         ' hours, not as a percentage.
-        totalEff = Math.Round((SelectedAttacks)) + Convert.ToInt32(txtRptGen.Text) + Convert.ToInt32(txtFindDiscuss.Text) + Convert.ToInt32(txtMisc.Text) + Convert.ToInt32(txtBuffer.Text)
+        totalEff = Math.Round(SelectedAttacks) + Convert.ToInt32(txtRptGen.Text) + Convert.ToInt32(txtFindDiscuss.Text) + Convert.ToInt32(txtMisc.Text) + Convert.ToInt32(txtBuffer.Text)
         txtTotalEfforts.Text = Convert.ToString(totalEff)
     End Sub
 
