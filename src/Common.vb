@@ -4,31 +4,31 @@ Module Common
     Public bConfirm As Boolean = True
 
     ''' <summary>
-    ''' Copies the figures from frmOptimise into row iNdex of frmMain.ListView1. Column 4 takes the
+    ''' Copies the figures from frmOptimise into row index of frmMain.ListView1. Column 4 takes the
     ''' new effort, column 5 the approach, and column 6 the original estimate and percentage. The
     ''' row must already have at least seven subitems or the indexing throws.
     ''' </summary>
-    Sub ApplyNew(ByVal iNdex As Integer)
+    Sub ApplyNew(ByVal index As Integer)
         ' When neither rbAMT nor rbAT is checked, the row is left unchanged.
         If frmOptimise.rbAMT.Checked Then
-            frmMain.ListView1.Items(iNdex).SubItems(4).Text = frmOptimise.txtNewEffort.Text
-            frmMain.ListView1.Items(iNdex).SubItems(6).Text = "oE = " & frmOptimise.txtOriEstimated.Text & ", Increase in effort = " & frmOptimise.cboAdd.Text & "%"
+            frmMain.ListView1.Items(index).SubItems(4).Text = frmOptimise.txtNewEffort.Text
+            frmMain.ListView1.Items(index).SubItems(6).Text = "oE = " & frmOptimise.txtOriEstimated.Text & ", Increase in effort = " & frmOptimise.cboAdd.Text & "%"
             ' The case order must match the item order of cboTestApproach; any other index leaves
             ' column 5 as it was.
             Select Case frmOptimise.cboTestApproach.SelectedIndex
                 Case 0
-                    frmMain.ListView1.Items(iNdex).SubItems(5).Text = "Manual and Fully Automated (Parallel Activity)"
+                    frmMain.ListView1.Items(index).SubItems(5).Text = "Manual and Fully Automated (Parallel Activity)"
                 Case 1
-                    frmMain.ListView1.Items(iNdex).SubItems(5).Text = "Manual and Fully Automated (Sequential Activity)"
+                    frmMain.ListView1.Items(index).SubItems(5).Text = "Manual and Fully Automated (Sequential Activity)"
                 Case 2
-                    frmMain.ListView1.Items(iNdex).SubItems(5).Text = "Manual and Partially Automated (Parallel Activity)"
+                    frmMain.ListView1.Items(index).SubItems(5).Text = "Manual and Partially Automated (Parallel Activity)"
                 Case 3
-                    frmMain.ListView1.Items(iNdex).SubItems(5).Text = "Manual and Partially Automated (Sequential Activity)"
+                    frmMain.ListView1.Items(index).SubItems(5).Text = "Manual and Partially Automated (Sequential Activity)"
             End Select
         ElseIf frmOptimise.rbAT.Checked Then
-            frmMain.ListView1.Items(iNdex).SubItems(4).Text = frmOptimise.txtNewEffort.Text
-            frmMain.ListView1.Items(iNdex).SubItems(5).Text = "Automated (Only)"
-            frmMain.ListView1.Items(iNdex).SubItems(6).Text = "oE = " & frmOptimise.txtOriEstimated.Text & ", Decrease in effort = " & frmOptimise.cboReduce.Text & "%"
+            frmMain.ListView1.Items(index).SubItems(4).Text = frmOptimise.txtNewEffort.Text
+            frmMain.ListView1.Items(index).SubItems(5).Text = "Automated (Only)"
+            frmMain.ListView1.Items(index).SubItems(6).Text = "oE = " & frmOptimise.txtOriEstimated.Text & ", Decrease in effort = " & frmOptimise.cboReduce.Text & "%"
         End If
     End Sub
 

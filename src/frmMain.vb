@@ -256,7 +256,7 @@ LoadFailed:
         CurrentEffort = SelectedAttacks
         ' For a Custom or optimised row the hours come from the value in the effort column, not
         ' from effort(). So this must be read before that column is cleared below.
-        Dim WasCustom As Double
+        Dim OldEffort As Double
         If (e.Item.Checked) Then
             ListView1.Items(e.Item.Index).SubItems(4).Text = effort(TestCat)
             ListView1.Items(e.Item.Index).SubItems(5).Text = "Manual (Only)"
@@ -267,7 +267,7 @@ LoadFailed:
         Else ' To detect differentiation between custom and others
 
             If (ListView1.Items(e.Item.Index).SubItems(4).Text <> "") Then
-                WasCustom = ListView1.Items(e.Item.Index).SubItems(4).Text
+                OldEffort = ListView1.Items(e.Item.Index).SubItems(4).Text
             End If
 
             ListView1.Items(e.Item.Index).SubItems(4).Text = ""
@@ -280,7 +280,7 @@ LoadFailed:
                 If (TestCat <> "Custom") And ListView1.Items(e.Item.Index).SubItems(6).Text = "" Then
                     CurrentEffort = SelectedAttacks - effort(TestCat)
                 Else
-                    CurrentEffort = SelectedAttacks - WasCustom
+                    CurrentEffort = SelectedAttacks - OldEffort
                 End If
             End If
         End If

@@ -6,7 +6,7 @@ Public Class frmOptimise
         Me.Close()
     End Sub
 
-    Private Sub frmFinalConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOptimise_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Both values come from the focused row of frmMain.ListView1: column 1 holds the test name
         ' and column 4 the estimated effort. With no row focused, or no effort, the dialog closes.
         If frmMain.ListView1.FocusedItem IsNot Nothing Then
